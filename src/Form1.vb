@@ -34,10 +34,10 @@ Public Class Form1
     Private Sub ShowToolbars_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowToolbars.Click
         ' The current state is read back from the control rather than kept on the form, so each
         ' press flips whatever the control now shows.
-        If AxPDFViewer1.Titlebar = True Then
-            AxPDFViewer1.Titlebar = False
+        If AxPDFViewer1.Toolbars = True Then
+            AxPDFViewer1.Toolbars = False
         Else
-            AxPDFViewer1.Titlebar = True
+            AxPDFViewer1.Toolbars = True
         End If
     End Sub
 
@@ -50,8 +50,6 @@ Public Class Form1
     End Sub
 
     Private Sub ShowTitlebar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowTitlebar.Click
-        ' This flips the same Titlebar property as ShowToolbars_Click, so a press on either button
-        ' undoes the other.
         If AxPDFViewer1.Titlebar = True Then
             AxPDFViewer1.Titlebar = False
         Else

@@ -39,4 +39,15 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")> _
+        Friend ReadOnly Property Settings() As Global.hostpdf.My.MySettings
+            Get
+                Return Global.hostpdf.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
