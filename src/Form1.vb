@@ -1,9 +1,6 @@
 Public Class Form1
 
-    ''' <summary>
-    ''' The Handles clause ties this to the LoadPDF button, whatever the method is called.
-    ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadPDF.Click
+    Private Sub LoadPDF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadPDF.Click
         With OpenFileDialog1
             .DefaultExt = "pdf"
             .Filter = "PDF File Formats (*.pdf)|*.pdf|All Files (*.*) | *.* ||"
